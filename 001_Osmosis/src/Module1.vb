@@ -67,9 +67,9 @@ Module Module1
         Try
             If Voice Is Nothing Then
                 Dim CLSIDSpSharedRecognizer As New Guid("{96749377-3391-11D2-9EE3-00C04F797396}")
-                ' The instance is created from a CLSID only on first use, or after EndStream has
-                ' cleared it. It is then treated as an SpVoice.
-                Voice = Activator.CreateInstance(Type.GetTypeFromCLSID(CLSIDSpSharedRecognizer))
+                ' The instance is created only on first use, or after EndStream has cleared it. The
+                ' CLSID above names the same SpVoice class.
+                Voice = New SpeechLib.SpVoice
             End If
             Voice.Voice = Voice.GetVoices.Item(SettingVoice)
 

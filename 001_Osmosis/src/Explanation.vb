@@ -1,0 +1,3 @@
+Public Class Explanation
+
+End Class
