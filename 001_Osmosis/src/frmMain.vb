@@ -135,7 +135,7 @@ Public Class frmMain
     ''' </summary>
     Private Sub SaveToWAVFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToWAVFileToolStripMenuItem.Click
         My.Computer.FileSystem.WriteAllText(My.Application.Info.DirectoryPath & "\temp.txt", TextBox1.Text, False)
-        Process.Start(My.Application.Info.DirectoryPath & "\SaveAudioFile.exe")
+        Process.Start(IO.Path.Combine(My.Application.Info.DirectoryPath, "SaveAudioFile.exe"))
     End Sub
 
     Private Sub OptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionsToolStripMenuItem.Click
