@@ -163,7 +163,7 @@ Module Module1
     ''' </summary>
     Public Sub SaveOptions()
         Try
-            My.Computer.Registry.CurrentUser.CreateSubKey("Software\OsmosisTTS")
+            My.Computer.Registry.CurrentUser.CreateSubKey("Software\OsmosisTTS").Close()
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\OsmosisTTS", "SettingVoice", SettingVoice.ToString)
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\OsmosisTTS", "SettingVoiceSpeed", SettingVoiceSpeed.ToString)
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\OsmosisTTS", "SettingVoiceVolume", SettingVoiceVolume.ToString)
@@ -410,10 +410,19 @@ Module Module1
             frmMain.SearchThreeToolStripMenuItem.Checked = False
             frmMain.SearchFourToolStripMenuItem.Checked = False
 
+            frmMain.SearchOneToolStripMenuItem1.Checked = True
+            frmMain.SearchTwoToolStripMenuItem1.Checked = False
+            frmMain.SearchThreeToolStripMenuItem1.Checked = False
+            frmMain.SearchFourToolStripMenuItem1.Checked = False
+
             frmMain.SearchOneToolStripMenuItem.Text = SettingSearchName1
+            frmMain.SearchOneToolStripMenuItem1.Text = SettingSearchName1
             frmMain.SearchTwoToolStripMenuItem.Text = SettingSearchName2
+            frmMain.SearchTwoToolStripMenuItem1.Text = SettingSearchName2
             frmMain.SearchThreeToolStripMenuItem.Text = SettingSearchName3
+            frmMain.SearchThreeToolStripMenuItem1.Text = SettingSearchName3
             frmMain.SearchFourToolStripMenuItem.Text = SettingSearchName4
+            frmMain.SearchFourToolStripMenuItem1.Text = SettingSearchName4
             frmMain.TextBox1.BackColor = SettingBackgroundColor
             frmMain.TextBox1.ForeColor = SettingFontColor
             frmMain.TextBox1.Font = SettingFont
@@ -426,6 +435,7 @@ Module Module1
             If Not (TheValue Is Nothing) Then
                 tmpReg.DeleteValue("OsmosisTTS")
             End If
+            tmpReg.Close()
 
             SettingAudioFormat = "WAV"
             SettingBitrate = "192"

@@ -4,9 +4,10 @@ Public Class frmOptions
     Private Sub frmOptions_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
 
-        ' The explanation button is visible only when MP3 is selected and no encoder was found, so
-        ' the saved format falls back to WAV in that case.
-        If cmdExplanation.Visible = True Then
+        ' MP3 with no encoder, the case in which CheckForLameEncoder shows the explanation button,
+        ' falls back to WAV. The button can't tell: it reads not visible while its tab is hidden.
+        If cboFormat.Text <> "WAV" And My.Computer.FileSystem.FileExists(SettingPathToLameEncoder) = False _
+        And My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\lame.exe") = False Then
             cboFormat.Text = "WAV"
         End If
 
@@ -45,6 +46,10 @@ Public Class frmOptions
         frmMain.SearchTwoToolStripMenuItem.Text = SearchNameTwo.Text
         frmMain.SearchThreeToolStripMenuItem.Text = SearchNameThree.Text
         frmMain.SearchFourToolStripMenuItem.Text = SearchNameFour.Text
+        frmMain.SearchOneToolStripMenuItem1.Text = SearchNameOne.Text
+        frmMain.SearchTwoToolStripMenuItem1.Text = SearchNameTwo.Text
+        frmMain.SearchThreeToolStripMenuItem1.Text = SearchNameThree.Text
+        frmMain.SearchFourToolStripMenuItem1.Text = SearchNameFour.Text
 
         If SettingUseSearchHistory = True Then
             frmMain.SearchHistoryToolStripMenuItem.Visible = True
@@ -93,6 +98,10 @@ Public Class frmOptions
             frmMain.SearchThreeToolStripMenuItem.Checked = False
             frmMain.SearchFourToolStripMenuItem.Checked = True
         End If
+        frmMain.SearchOneToolStripMenuItem1.Checked = frmMain.SearchOneToolStripMenuItem.Checked
+        frmMain.SearchTwoToolStripMenuItem1.Checked = frmMain.SearchTwoToolStripMenuItem.Checked
+        frmMain.SearchThreeToolStripMenuItem1.Checked = frmMain.SearchThreeToolStripMenuItem.Checked
+        frmMain.SearchFourToolStripMenuItem1.Checked = frmMain.SearchFourToolStripMenuItem.Checked
 
         ' save settings for the audio format
         SettingAudioFormat = cboFormat.Text
@@ -118,6 +127,7 @@ Public Class frmOptions
         Dim myVoices As ISpeechObjectTokens
         Dim VoiceArray As ArrayList
         Dim startwithwindows As Object
+        Dim RunKey As Microsoft.Win32.RegistryKey
 
         myVoice = New SpVoice
         myVoices = myVoice.GetVoices()
@@ -136,9 +146,8 @@ Public Class frmOptions
         txtFont.BackColor = SettingBackgroundColor
         txtFont.ForeColor = SettingFontColor
 
-        ' Only the name and size are copied, so the new Font has regular style and drops any bold
-        ' or italic.
-        SettingFont = New Font(frmMain.TextBox1.Font.Name, frmMain.TextBox1.Font.Size)
+        ' The name, size and style are copied, so a bold or italic font stays as it is.
+        SettingFont = New Font(frmMain.TextBox1.Font.Name, frmMain.TextBox1.Font.Size, frmMain.TextBox1.Font.Style)
 
         txtFont.Font = SettingFont
         'reset voice options
@@ -193,8 +202,10 @@ Public Class frmOptions
 
         ' The checkbox reflects the "OsmosisTTS" value under the current user's Run key rather
         ' than a stored setting.
-        startwithwindows = My.Computer.Registry.CurrentUser.OpenSubKey _
-        ("Software\Microsoft\Windows\CurrentVersion\Run", True).GetValue("OsmosisTTS")
+        RunKey = My.Computer.Registry.CurrentUser.OpenSubKey _
+        ("Software\Microsoft\Windows\CurrentVersion\Run", True)
+        startwithwindows = RunKey.GetValue("OsmosisTTS")
+        RunKey.Close()
 
         If startwithwindows Is Nothing Then
             chkStartWithWindows.Checked = False
@@ -329,6 +340,7 @@ Public Class frmOptions
     Private Sub cmdResetDefaults_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdResetDefaults.Click
 
         Dim startwithwindows As Object
+        Dim RunKey As Microsoft.Win32.RegistryKey
 
         SetDefaultSettings()
         ' Setting Checked in code does not raise Click, so the Run key entry is left as is. The
@@ -388,8 +400,10 @@ Public Class frmOptions
         chkAutoHideBrowser.Checked = SettingHideBrowser
         chkMinimizeToTooltray.Checked = SettingMinimizeToTooltray
 
-        startwithwindows = My.Computer.Registry.CurrentUser.OpenSubKey _
-        ("Software\Microsoft\Windows\CurrentVersion\Run", True).GetValue("OsmosisTTS")
+        RunKey = My.Computer.Registry.CurrentUser.OpenSubKey _
+        ("Software\Microsoft\Windows\CurrentVersion\Run", True)
+        startwithwindows = RunKey.GetValue("OsmosisTTS")
+        RunKey.Close()
 
         If startwithwindows Is Nothing Then
             chkStartWithWindows.Checked = False
@@ -462,6 +476,7 @@ Public Class frmOptions
             If RegKey.GetValue(sValueName) = Nothing Then
                 RegKey.SetValue(sValueName, sValue, Microsoft.Win32.RegistryValueKind.String)
             End If
+            RegKey.Close()
 
         Else
             'remove from registry
@@ -471,6 +486,7 @@ Public Class frmOptions
 
             If Not key Is Nothing Then
                 key.DeleteValue("OsmosisTTS")
+                key.Close()
             End If
 
         End If
