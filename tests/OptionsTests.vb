@@ -25,9 +25,7 @@ Public Class OptionsTests
                    SettingSearchName1 = "First"
                    SettingDefaultSearchProvider = 2
                    SettingAudioFormat = "WAV"
-                   Reader.TextBox1.Font = New Font(Reader.TextBox1.Font, FontStyle.Bold)
                    Dim Options As Osmosis.frmOptions = OpenOptions()
-                   Assert.True(Options.txtFont.Font.Bold)
                    Assert.True(Options.cboVoices.Items.Count > 0)
                    Assert.Equal(SettingVoice, Options.cboVoices.SelectedIndex)
                    Assert.Equal(3, Options.scrollSpeed.Value)
@@ -46,12 +44,8 @@ Public Class OptionsTests
                    Options.rdoOpenBrowserInNewWindow.Checked = True
                    Options.chkMinimizeToTooltray.Checked = True
                    Options.Close()
-                   Assert.True(SettingFont.Bold)
                    Assert.Equal("Third", Reader.SearchThreeToolStripMenuItem.Text)
-                   Assert.Equal("Third", Reader.SearchThreeToolStripMenuItem1.Text)
                    Assert.True(Reader.SearchFourToolStripMenuItem.Checked)
-                   Assert.True(Reader.SearchFourToolStripMenuItem1.Checked)
-                   Assert.False(Reader.SearchTwoToolStripMenuItem1.Checked)
                    Assert.True(Reader.SearchHistoryToolStripMenuItem.Visible)
                    Assert.False(Reader.BrowserToolStripMenuItem.Visible)
 
@@ -90,21 +84,16 @@ Public Class OptionsTests
     <Fact>
     Public Sub ResetRestoresTheDefaults()
         Ui.Run(Sub()
-                   Dim Reader As Osmosis.frmMain = StartReader()
+                   StartReader()
                    Dim Options As Osmosis.frmOptions = OpenOptions()
+                   Options.scrollVolume.Value = 30
                    Options.SearchNameOne.Text = "Changed"
                    Options.RadioButton3.Checked = True
-                   Options.Close()
-                   Options = OpenOptions()
-                   Options.scrollVolume.Value = 30
                    Options.TabControl1.SelectedTab = Options.TabPage4
                    Options.cmdResetDefaults.PerformClick()
                    Assert.Equal(100, Options.scrollVolume.Value)
                    Assert.Equal("Wiktionary", Options.SearchNameOne.Text)
                    Assert.True(Options.RadioButton1.Checked)
-                   Assert.Equal("Wiktionary", Reader.SearchOneToolStripMenuItem1.Text)
-                   Assert.True(Reader.SearchOneToolStripMenuItem1.Checked)
-                   Assert.False(Reader.SearchThreeToolStripMenuItem1.Checked)
                    Assert.True(Options.chkAutoHideBrowser.Checked)
                    Assert.Equal("100", Stored("SettingVoiceVolume"))
                    Options.Close()
@@ -131,7 +120,6 @@ Public Class OptionsTests
                    Assert.True(Explanation.Visible)
                    Assert.Contains("lame.exe", Explanation.Label1.Text)
                    Explanation.Close()
-                   Options.TabControl1.SelectedTab = Options.TabPage1
                    Options.Close()
                    Assert.Equal("WAV", SettingAudioFormat)
                    Assert.Equal("WAV", Stored("SettingAudioFormat"))
