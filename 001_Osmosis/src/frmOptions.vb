@@ -307,7 +307,7 @@ Public Class frmOptions
     ''' The live voice is changed only while speaking. Otherwise the value is stored when the dialog
     ''' closes.
     ''' </summary>
-    Private Sub HScrollBar1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles scrollSpeed.Scroll
+    Private Sub scrollSpeed_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles scrollSpeed.Scroll
         If SpeakingStatus = SpeakingStatusEnum.Speaking Then
             Voice.Rate = scrollSpeed.Value
             Label2.Text = "Speed =" & Str(scrollSpeed.Value)
