@@ -65,31 +65,31 @@ Public Class Form1
         If TheFileName <> "" Then
             If SettingAudioFormat = "WAV" Then
                 Dim fstream As SpeechLib.SpFileStream = Nothing
-                Dim MyProgram As SpeechLib.SpVoice
-                MyProgram = New SpeechLib.SpVoice
+                Dim MyVoice As SpeechLib.SpVoice
+                MyVoice = New SpeechLib.SpVoice
                 fstream = New SpeechLib.SpFileStream
                 fstream.Open(TheFileName, SpeechLib.SpeechStreamFileMode.SSFMCreateForWrite)
-                MyProgram.AudioOutputStream = fstream
-                MyProgram.Rate = SettingVoiceSpeed
-                MyProgram.Volume = SettingVoiceVolume
-                MyProgram.Voice = MyProgram.GetVoices().Item(SettingVoice)
+                MyVoice.AudioOutputStream = fstream
+                MyVoice.Rate = SettingVoiceSpeed
+                MyVoice.Volume = SettingVoiceVolume
+                MyVoice.Voice = MyVoice.GetVoices().Item(SettingVoice)
                 ' Speak with default flags returns only after all text is written, so closing the
                 ' stream afterwards is safe.
-                MyProgram.Speak(TempText)
+                MyVoice.Speak(TempText)
                 fstream.Close()
             Else
                 Dim fstream As SpeechLib.SpFileStream = Nothing
-                Dim MyProgram As SpeechLib.SpVoice
-                MyProgram = New SpeechLib.SpVoice
+                Dim MyVoice As SpeechLib.SpVoice
+                MyVoice = New SpeechLib.SpVoice
                 fstream = New SpeechLib.SpFileStream
                 ' The intermediate WAV goes beside the chosen MP3 and replaces any existing
                 ' temp.wav there.
                 fstream.Open(System.IO.Path.GetDirectoryName(SaveFileDialog1.FileName) & "\temp.wav", SpeechLib.SpeechStreamFileMode.SSFMCreateForWrite)
-                MyProgram.AudioOutputStream = fstream
-                MyProgram.Rate = SettingVoiceSpeed
-                MyProgram.Volume = SettingVoiceVolume
-                MyProgram.Voice = MyProgram.GetVoices().Item(SettingVoice)
-                MyProgram.Speak(TempText)
+                MyVoice.AudioOutputStream = fstream
+                MyVoice.Rate = SettingVoiceSpeed
+                MyVoice.Volume = SettingVoiceVolume
+                MyVoice.Voice = MyVoice.GetVoices().Item(SettingVoice)
+                MyVoice.Speak(TempText)
                 fstream.Close()
                 Dim FinalEncoding As String
                 If SettingVBR = True Then
