@@ -66,9 +66,7 @@ Module Module1
     Public Sub SayText(ByVal TextToSay As String)
         Try
             If Voice Is Nothing Then
-                Dim CLSIDSpSharedRecognizer As New Guid("{96749377-3391-11D2-9EE3-00C04F797396}")
-                ' The instance is created only on first use, or after EndStream has cleared it. The
-                ' CLSID above names the same SpVoice class.
+                ' The instance is created only on first use, or after EndStream has cleared it.
                 Voice = New SpeechLib.SpVoice
             End If
             Voice.Voice = Voice.GetVoices.Item(SettingVoice)
@@ -399,8 +397,8 @@ Module Module1
             SettingFont = New Font("Palatino Linotype", 27.75)
             SettingFontName = SettingFont.Name
             SettingFontSize = SettingFont.Size
-            SettingFontColor = ColorTranslator.FromHtml(-7091713)
-            SettingBackgroundColor = ColorTranslator.FromHtml(-11580081)
+            SettingFontColor = Color.FromArgb(-7091713)
+            SettingBackgroundColor = Color.FromArgb(-11580081)
             SettingHideBrowser = True
             frmMain.SearchHistoryToolStripMenuItem.Visible = False
             frmMain.BrowserToolStripMenuItem.Visible = True
